@@ -58,7 +58,7 @@ Public Class ReportManagers
         '
         'SqlConnection1
         '
-        Me.SqlConnection1.ConnectionString = "Data Source=localhost;Initial Catalog=AdventureWorksT;Integrated Security=True"
+        Me.SqlConnection1.ConnectionString = My.Settings.AdventureWorksTConnectionString
         Me.SqlConnection1.FireInfoMessageEventOnUserErrors = False
         '
         'textBox7

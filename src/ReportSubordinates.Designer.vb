@@ -56,7 +56,7 @@ Partial Class ReportSubordinates
 		' 
 		' SqlConnection1
 		' 
-		Me.SqlConnection1.ConnectionString = "Data Source=localhost;Initial Catalog=AdventureWorksT;Integrated Security=True"
+		Me.SqlConnection1.ConnectionString = My.Settings.AdventureWorksTConnectionString
 		Me.SqlConnection1.FireInfoMessageEventOnUserErrors = False
 		' 
 		' SqlDataAdapter1
