@@ -44,7 +44,7 @@ Partial Class Report1
         Me.textBox3.Style.Font.Style = System.Drawing.FontStyle.Bold
         Me.textBox3.Style.TextAlign = Telerik.Reporting.Drawing.HorizontalAlign.Left
         Me.textBox3.Style.VerticalAlign = Telerik.Reporting.Drawing.VerticalAlign.Middle
-        Me.textBox3.Value = "=IIf(Fields.Name Like 'bikes','Item description','Item description required')"
+        Me.textBox3.Value = "=IIf(Fields.Name Like 'bikes','Item description required','Item description')"
         '
         'textBox2
         '

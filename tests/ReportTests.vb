@@ -11,10 +11,10 @@ Public Class Report1Tests
     Public Sub RendersEachItemWithTheUserFunctionTheIIfLineAndTheBikesColour()
         Dim expected = "There is a warning if the Item's name is ""Bikes""" & vbLf &
             "Expression" & vbCrLf & "User function" & vbCrLf & "Conditional formating" & vbLf &
-            "Item description [background 255,128,64]" & vbLf & "Action Required" & vbLf & "1" & vbLf &
-            "Item description required" & vbLf & "Components" & vbLf & "2" & vbLf &
-            "Item description required" & vbLf & "Clothing" & vbLf & "3" & vbLf &
-            "Item description required" & vbLf & "Accessories" & vbLf & "4" & vbLf
+            "Item description required [background 255,128,64]" & vbLf & "Action Required" & vbLf & "1" & vbLf &
+            "Item description" & vbLf & "Components" & vbLf & "2" & vbLf &
+            "Item description" & vbLf & "Clothing" & vbLf & "3" & vbLf &
+            "Item description" & vbLf & "Accessories" & vbLf & "4" & vbLf
         Assert.Equal(expected, TextRenderer.Render(New Report1()))
     End Sub
 
