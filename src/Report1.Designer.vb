@@ -29,14 +29,14 @@ Partial Class Report1
         Me.panel1.Location = New Telerik.Reporting.Drawing.PointU(New Telerik.Reporting.Drawing.Unit(0.21164020895957947, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(0.21164020895957947, Telerik.Reporting.Drawing.UnitType.Cm))
         Me.panel1.Name = "panel1"
         Me.panel1.Size = New Telerik.Reporting.Drawing.SizeU(New Telerik.Reporting.Drawing.Unit(14.603175163269043, Telerik.Reporting.Drawing.UnitType.Cm), New Telerik.Reporting.Drawing.Unit(1.4814815521240234, Telerik.Reporting.Drawing.UnitType.Cm))
-        Me.panel1.Style.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(192, Byte), Integer))
-        Me.panel1.Style.BorderColor.Default = System.Drawing.Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(64, Byte), Integer), CType(CType(0, Byte), Integer))
+        Me.panel1.Style.BackgroundColor = System.Drawing.Color.FromArgb(255, 224, 192)
+        Me.panel1.Style.BorderColor.Default = System.Drawing.Color.FromArgb(192, 64, 0)
         Me.panel1.Style.BorderStyle.Default = Telerik.Reporting.Drawing.BorderType.Solid
         '
         'textBox3
         '
         FormattingRule1.Filters.AddRange(New Telerik.Reporting.Data.Filter() {New Telerik.Reporting.Data.Filter("= Fields.Name", Telerik.Reporting.Data.FilterOperator.Equal, "Bikes")})
-        FormattingRule1.Style.BackgroundColor = System.Drawing.Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(64, Byte), Integer))
+        FormattingRule1.Style.BackgroundColor = System.Drawing.Color.FromArgb(255, 128, 64)
         Me.textBox3.ConditionalFormatting.AddRange(New Telerik.Reporting.Drawing.FormattingRule() {FormattingRule1})
         Me.textBox3.Dock = System.Windows.Forms.DockStyle.Top
         Me.textBox3.Name = "textBox3"
